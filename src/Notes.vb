@@ -1,0 +1,6 @@
+''' <summary>
+''' A window showing pasted text or RTF.
+''' </summary>
+Public Class Notes
+
+End Class
