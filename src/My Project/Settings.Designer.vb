@@ -13,7 +13,9 @@ Namespace My
         Private Shared addedHandlerLockObject As New Object
 
         Private Shared Sub AutoSaveSettings(ByVal sender As Global.System.Object, ByVal e As Global.System.EventArgs)
-            If My.Application.SaveMySettingsOnExit Then
+            ' Mono writes a setting that still holds its default as empty, so the settings are
+            ' saved only once one of them was set.
+            If My.Application.SaveMySettingsOnExit AndAlso My.Settings.PropertyValues.Cast(Of Global.System.Configuration.SettingsPropertyValue)().Any(Function(v) v.IsDirty) Then
                 My.Settings.Save()
             End If
         End Sub
