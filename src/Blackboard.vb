@@ -338,14 +338,14 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
         PictureBox1.Image = image
         draw = Graphics.FromImage(image)
         gfx = PictureBox1.CreateGraphics
-        If Not Directory.Exists(My.Settings.templink & "\Blackboard") Then
-            Directory.CreateDirectory(My.Settings.templink & "\Blackboard")
+        If Not Directory.Exists(Path.Combine(My.Settings.templink, "Blackboard")) Then
+            Directory.CreateDirectory(Path.Combine(My.Settings.templink, "Blackboard"))
         End If
-        If Not Directory.Exists(My.Settings.templink & "\BlackboardBG") Then
-            Directory.CreateDirectory(My.Settings.templink & "\BlackboardBG")
+        If Not Directory.Exists(Path.Combine(My.Settings.templink, "BlackboardBG")) Then
+            Directory.CreateDirectory(Path.Combine(My.Settings.templink, "BlackboardBG"))
         End If
-        Temp = My.Settings.templink & "\Blackboard\"
-        TempBG = My.Settings.templink & "\BlackboardBG\"
+        Temp = Path.Combine(My.Settings.templink, "Blackboard") & Path.DirectorySeparatorChar
+        TempBG = Path.Combine(My.Settings.templink, "BlackboardBG") & Path.DirectorySeparatorChar
         LoadingFinished = True
 
         Try
@@ -424,8 +424,8 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
             Exit Sub
         End If
         Try
-            ' Files are named by page number, e.g. page 3 becomes "<templink>\Blackboard\3.jpg"
-            ' plus "<templink>\BlackboardBG\3.TxtBG", both JPEG encoded. Save errors are
+            ' Files are named by page number, e.g. page 3 becomes "<templink>/Blackboard/3.jpg"
+            ' plus "<templink>/BlackboardBG/3.TxtBG", both JPEG encoded. Save errors are
             ' swallowed, so paging continues even if the folder is missing.
             image.Save(Temp & Pagenow & ".jpg", ImageFormat.Jpeg)
             BG.Save(TempBG & Pagenow & ".TxtBG", ImageFormat.Jpeg)
@@ -907,7 +907,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
         ' Only later saves use the new folder. Pages already saved stay under the previous folder,
         ' and no folder is created here.
         My.Settings.templink = InputBox("Set the Temp link for exporting:", "Bralanix Blackboard temp link selection", My.Settings.templink)
-        Temp = My.Settings.templink & "\Blackboard\"
-        TempBG = My.Settings.templink & "\BlackboardBG\"
+        Temp = Path.Combine(My.Settings.templink, "Blackboard") & Path.DirectorySeparatorChar
+        TempBG = Path.Combine(My.Settings.templink, "BlackboardBG") & Path.DirectorySeparatorChar
     End Sub
 End Class
