@@ -335,6 +335,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
         PictureBox1.AllowDrop = True
         image = New Bitmap(My.Resources.bg11, PictureBox1.Width, PictureBox1.Height)
         BG = New Bitmap(image)
+        preimage = New Bitmap(PictureBox1.Width, PictureBox1.Height)
         PictureBox1.Image = image
         draw = Graphics.FromImage(image)
         gfx = PictureBox1.CreateGraphics
