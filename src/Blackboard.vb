@@ -395,12 +395,14 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
 
 
     Private Sub PictureBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+        ' The width is set first, as its Scroll handler would switch a width of 10 or less back to
+        ' freehand.
+        ChangeTo(IntCache)
         shape = "rect"
         PictureBox3.BackColor = Color.Transparent
         PictureBox2.BackColor = Color.Transparent
         PictureBox28.BackColor = Color.Transparent
         PictureBox4.BackColor = Color.Yellow
-        ChangeTo(IntCache)
 
         PictureBox15.BackColor = Color.Transparent
         PictureBox24.BackgroundImage = Nothing
