@@ -155,7 +155,7 @@ Public Class PicPreview
             End If
         Next
         ' Keeps only the g matching paths, in directory order.
-        Dim tmp(g) As String
+        Dim tmp(g - 1) As String
         Array.Clear(Files, g, Files.Length - g)
         Array.Copy(Files, tmp, g)
 
@@ -405,8 +405,8 @@ Public Class PicPreview
         Try
             Label1.Visible = False
             Dim x As New Random
-            ' The upper bound of Random.Next is exclusive, so indexes run from 0 to Length-2.
-            Dim a = x.Next(0, Me.Files.Length - 1)
+            ' The upper bound of Random.Next is exclusive, so indexes run from 0 to Length-1.
+            Dim a = x.Next(0, Me.Files.Length)
             Image = OpenImage(Files(a))
 
             Me.BackgroundImage = Image
