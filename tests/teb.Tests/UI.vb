@@ -63,13 +63,23 @@ Friend Module UI
         target.GetType().GetMethod("On" & name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {e})
     End Sub
 
+    Sub Click(ByVal target As Control)
+        Raise(target, "Click", EventArgs.Empty)
+    End Sub
+
+    Function Mouse(ByVal x As Integer, ByVal y As Integer, Optional ByVal button As MouseButtons = MouseButtons.Left) As MouseEventArgs
+        Return New MouseEventArgs(button, 1, x, y, 0)
+    End Function
+
+    ''' <summary>
+    ''' A left drag on target: down at the first point, a move to each other one, up at the last.
+    ''' </summary>
     Sub Drag(ByVal target As Control, ByVal ParamArray points() As Point)
-        Raise(target, "MouseDown", New MouseEventArgs(MouseButtons.Left, 1, points(0).X, points(0).Y, 0))
+        Raise(target, "MouseDown", Mouse(points(0).X, points(0).Y))
         For Each p In points.Skip(1)
-            Raise(target, "MouseMove", New MouseEventArgs(MouseButtons.Left, 0, p.X, p.Y, 0))
+            Raise(target, "MouseMove", Mouse(p.X, p.Y))
         Next
-        Dim last As Point = points(points.Length - 1)
-        Raise(target, "MouseUp", New MouseEventArgs(MouseButtons.Left, 1, last.X, last.Y, 0))
+        Raise(target, "MouseUp", Mouse(points.Last().X, points.Last().Y))
     End Sub
 
     Sub Drop(ByVal target As Control, ByVal file As String)
@@ -105,18 +115,90 @@ Friend Module UI
     Function Said(ByVal steps As Action) As String
         Return WhileOpen(steps, Function(box)
                                     box.Close()
-                                    Return CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
+                                    Return CStr(Inner(box, "msgbox_text"))
                                 End Function)
     End Function
 
-    Function Picture(ByVal file As String, ByVal w As Integer, ByVal h As Integer, ByVal c As Color) As String
-        Using bmp As New Bitmap(w, h)
-            Using g = Graphics.FromImage(bmp)
-                g.Clear(c)
-            End Using
-            Directory.CreateDirectory(Path.GetDirectoryName(file))
-            bmp.Save(file, Imaging.ImageFormat.Png)
+    ''' <summary>
+    ''' An answer for WhileOpen that picks file in a file dialog.
+    ''' </summary>
+    Function Choose(ByVal file As String) As Func(Of Form, String)
+        Return Function(form)
+                   Dim dialog As Object = Inner(form, "owner")
+                   CType(Inner(dialog, "fileNameComboBox"), ComboBox).Text = file
+                   CType(Inner(dialog, "openSaveButton"), Button).PerformClick()
+                   Return Nothing
+               End Function
+    End Function
+
+    ''' <summary>
+    ''' A field that the program or Mono keeps to itself.
+    ''' </summary>
+    Function Inner(ByVal o As Object, ByVal name As String) As Object
+        Dim t As Type = o.GetType()
+        Do
+            Dim f = t.GetField(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance)
+            If f IsNot Nothing Then Return f.GetValue(o)
+            t = t.BaseType
+        Loop
+    End Function
+
+    ''' <summary>
+    ''' The window state that the program last gave form: with no window manager, as under a bare
+    ''' Xvfb, Mono's WindowState stays Normal whatever was asked.
+    ''' </summary>
+    Function Asked(ByVal form As Form) As FormWindowState
+        Return CType(Inner(form, "window_state"), FormWindowState)
+    End Function
+
+    Function Solid(ByVal w As Integer, ByVal h As Integer, ByVal c As Color) As Bitmap
+        Dim bmp As New Bitmap(w, h)
+        Using g = Graphics.FromImage(bmp)
+            g.Clear(c)
+        End Using
+        Return bmp
+    End Function
+
+    ''' <summary>
+    ''' Writes a picture file of one colour.
+    ''' </summary>
+    Function Picture(ByVal file As String, ByVal c As Color) As String
+        Directory.CreateDirectory(Path.GetDirectoryName(file))
+        Using bmp = Solid(40, 30, c)
+            bmp.Save(file, Imaging.ImageFormat.Bmp)
         End Using
         Return file
     End Function
+
+    ''' <summary>
+    ''' The colour of the picture that form shows.
+    ''' </summary>
+    Function Shown(ByVal form As Form) As Integer
+        Return CType(form.BackgroundImage, Bitmap).GetPixel(0, 0).ToArgb()
+    End Function
+
+    ''' <summary>
+    ''' Drops the second of three pictures, in a folder with a file that is no picture, on form;
+    ''' three steps to the right, and three to the left, each show the three and come back.
+    ''' </summary>
+    Sub BrowsesItsFolderWrapping(ByVal form As Form)
+        Dim pictures = Path.Combine(Folder, "pictures")
+        Dim colours = {Color.Red.ToArgb(), Color.Lime.ToArgb(), Color.Blue.ToArgb()}
+        For n = 0 To 2
+            Picture(Path.Combine(pictures, n & ".bmp"), Color.FromArgb(colours(n)))
+        Next
+        File.WriteAllText(Path.Combine(pictures, "notes.txt"), "no picture")
+        form.Show()
+        Drop(form, Path.Combine(pictures, "1.bmp"))
+        Assert.Equal(colours(1), Shown(form))
+        For Each direction In {Keys.Right, Keys.Left}
+            Dim seen As New List(Of Integer)
+            For n = 1 To 3
+                Key(form, direction)
+                seen.Add(Shown(form))
+            Next
+            Assert.Equal(colours.OrderBy(Function(c) c), seen.OrderBy(Function(c) c))
+            Assert.Equal(colours(1), seen.Last())
+        Next
+    End Sub
 End Module
