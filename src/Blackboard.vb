@@ -477,7 +477,9 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
 
         ' Paste priority is bitmap first, then RTF, then plain text. A bitmap opens in a floating
         ' window, text in a note, and anything else is ignored.
-        If Clipboard.GetDataObject.GetDataPresent(DataFormats.Bitmap) Then
+        If Clipboard.GetDataObject Is Nothing Then
+
+        ElseIf Clipboard.GetDataObject.GetDataPresent(DataFormats.Bitmap) Then
 
             SetInitialCondtions()
 
@@ -621,7 +623,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
         End Try
     End Sub
 
-    Private Sub PictureBox14_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox7.MouseDown, PictureBox12.MouseDown, PictureBox13.MouseDown, PictureBox18.MouseDown, PictureBox19.MouseDown, PictureBox19.MouseDown, PictureBox22.MouseDown, PictureBox21.MouseDown, PictureBox20.MouseDown, PictureBox28.MouseDown, PictureBox11.MouseDown
+    Private Sub PictureBox14_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox7.MouseDown, PictureBox12.MouseDown, PictureBox13.MouseDown, PictureBox18.MouseDown, PictureBox19.MouseDown, PictureBox22.MouseDown, PictureBox21.MouseDown, PictureBox20.MouseDown, PictureBox28.MouseDown, PictureBox11.MouseDown
 
         texture = False
         If e.Button = Windows.Forms.MouseButtons.Left Then

@@ -82,6 +82,7 @@ Partial Class Pic2
         'ToolTip1
         '
         Me.ToolTip1.AutomaticDelay = 0
+        Me.ToolTip1.AutoPopDelay = 5000
         '
         'Label1
         '

@@ -157,11 +157,11 @@ Partial Class PicPreview
         Me.PictureBox16.Size = New System.Drawing.Size(28, 28)
         Me.PictureBox16.TabIndex = 115
         Me.PictureBox16.TabStop = False
-        Me.PictureBox16.Visible = False
         '
         'ToolTip1
         '
         Me.ToolTip1.AutomaticDelay = 0
+        Me.ToolTip1.AutoPopDelay = 5000
         '
         'PicPreview
         '

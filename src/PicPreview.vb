@@ -89,6 +89,11 @@ Public Class PicPreview
 
         End Try
     End Sub
+    ' Drawpanel holds the focus, so Left and Right are marked as input keys to reach mbox_KeyDown
+    ' instead of moving the focus.
+    Private Sub Drawpanel_PreviewKeyDown(sender As Object, e As PreviewKeyDownEventArgs) Handles Drawpanel.PreviewKeyDown
+        If e.KeyCode = Keys.Left Or e.KeyCode = Keys.Right Then e.IsInputKey = True
+    End Sub
     Private Sub PicPreview_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         GC.Collect()
     End Sub
@@ -144,10 +149,10 @@ Public Class PicPreview
         Dim g As Integer = 0
 
         For n As Integer = 0 To FilePath.Length - 1
-            ' Paths are lowercased and stripped of quotes before the extension test, so Files
-            ' holds lowercase paths.
-            FilePath(n) = FilePath(n).ToLower.Replace("""", "")
-            If FilePath(n).EndsWith("jpg") Or FilePath(n).EndsWith("png") Or FilePath(n).EndsWith("bmp") Or FilePath(n).EndsWith("gif") Then
+            ' Paths are stripped of quotes but keep their case, as files are opened by them; only
+            ' the extension test lowercases.
+            FilePath(n) = FilePath(n).Replace("""", "")
+            If FilePath(n).ToLower.EndsWith("jpg") Or FilePath(n).ToLower.EndsWith("png") Or FilePath(n).ToLower.EndsWith("bmp") Or FilePath(n).ToLower.EndsWith("gif") Then
                 Files(g) = FilePath(n)
                 g += 1
             Else

@@ -85,13 +85,16 @@ Public Class BoardTests
                 Stroke(board, 100)
                 Assert.Equal(board.PictureBox11.BackColor.ToArgb(), At(board, 150, 100))
                 Dim chosen = Color.FromArgb(10, 200, 30)
-                WhileOpen(Sub() Raise(board.PictureBox12, "MouseDown", Mouse(1, 1, MouseButtons.Right)),
+                Dim opened = 0
+                WhileOpen(Sub() Raise(board.PictureBox19, "MouseDown", Mouse(1, 1, MouseButtons.Right)),
                           Function(dialog)
+                              opened += 1
                               CType(Inner(dialog, "owner"), ColorDialog).Color = chosen
                               dialog.DialogResult = DialogResult.OK
                               Return Nothing
                           End Function)
-                Assert.Equal(chosen.ToArgb(), board.PictureBox12.BackColor.ToArgb())
+                Assert.Equal(1, opened)
+                Assert.Equal(chosen.ToArgb(), board.PictureBox19.BackColor.ToArgb())
                 Stroke(board, 200)
                 Assert.Equal(chosen.ToArgb(), At(board, 150, 200))
             End Sub)
@@ -212,6 +215,17 @@ Public Class BoardTests
                 Key(board, Keys.Control Or Keys.V)
                 Dim notes = Application.OpenForms.OfType(Of Notes)().Select(Function(n) n.RichTextBox1.Text.Trim())
                 Assert.Equal({"plain words", "rich words"}, notes)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub PasteOfAnEmptyClipboardOpensNothing()
+        Run(Sub()
+                Dim board = Fresh()
+                Clipboard.Clear()
+                Click(board.PictureBox17)
+                Key(board, Keys.Control Or Keys.V)
+                Assert.Equal({board}, Application.OpenForms.Cast(Of Form)())
             End Sub)
     End Sub
 

@@ -34,8 +34,12 @@ Public Class PicPreviewTests
     <Fact>
     Sub DroppedPictureBrowsesItsFolderAndTheSlideshowShowsItsPictures()
         Run(Sub()
-                Fresh()
-                Dim preview As New PicPreview
+                Dim board = Fresh()
+                Key(board, Keys.Right)
+                Click(board.PictureBox23)
+                Dim preview = Application.OpenForms.OfType(Of PicPreview)().Single()
+                Application.DoEvents()
+                Assert.True(preview.ClientRectangle.Contains(preview.PictureBox16.Bounds))
                 BrowsesItsFolderWrapping(preview)
                 Click(preview.PictureBox16)
                 Assert.True(preview.Timer1.Enabled)

@@ -91,16 +91,16 @@ Friend Module UI
     End Sub
 
     ''' <summary>
-    ''' Runs steps that open a modal window, hands that window to answer, and returns what
-    ''' answer gave back.
+    ''' Runs steps that open modal windows, hands each window once to answer, and returns what
+    ''' answer gave back last.
     ''' </summary>
     Function WhileOpen(ByVal steps As Action, ByVal answer As Func(Of Form, String)) As String
         Dim said As String = Nothing
+        Dim answered As New HashSet(Of Form)
         Using poll As New System.Windows.Forms.Timer With {.Interval = 50}
             AddHandler poll.Tick, Sub()
-                                      Dim modal = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)
+                                      Dim modal = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso answered.Add(f))
                                       If modal Is Nothing Then Return
-                                      poll.Stop()
                                       said = answer(modal)
                                   End Sub
             poll.Start()
@@ -178,18 +178,20 @@ Friend Module UI
     End Function
 
     ''' <summary>
-    ''' Drops the second of three pictures, in a folder with a file that is no picture, on form;
+    ''' Drops the second of three pictures, in a folder with a file that is no picture, on form
+    ''' (their names have capitals, as paths are case-sensitive here);
     ''' three steps to the right, and three to the left, each show the three and come back.
     ''' </summary>
     Sub BrowsesItsFolderWrapping(ByVal form As Form)
-        Dim pictures = Path.Combine(Folder, "pictures")
-        Dim colours = {Color.Red.ToArgb(), Color.Lime.ToArgb(), Color.Blue.ToArgb()}
-        For n = 0 To 2
-            Picture(Path.Combine(pictures, n & ".bmp"), Color.FromArgb(colours(n)))
+        Dim pictures = Path.Combine(Folder, "Pictures")
+        Dim named = {Color.Red, Color.Lime, Color.Blue}
+        Dim colours = named.Select(Function(c) c.ToArgb()).ToArray()
+        For Each c In named
+            Picture(Path.Combine(pictures, c.Name & ".bmp"), c)
         Next
         File.WriteAllText(Path.Combine(pictures, "notes.txt"), "no picture")
         form.Show()
-        Drop(form, Path.Combine(pictures, "1.bmp"))
+        Drop(form, Path.Combine(pictures, "Lime.bmp"))
         Assert.Equal(colours(1), Shown(form))
         For Each direction In {Keys.Right, Keys.Left}
             Dim seen As New List(Of Integer)
