@@ -477,9 +477,8 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
 
         ' Paste priority is bitmap first, then RTF, then plain text. A bitmap opens in a floating
         ' window, text in a note, and anything else is ignored.
-        If Clipboard.GetDataObject Is Nothing Then
-
-        ElseIf Clipboard.GetDataObject.GetDataPresent(DataFormats.Bitmap) Then
+        If Clipboard.GetDataObject Is Nothing Then Exit Sub
+        If Clipboard.GetDataObject.GetDataPresent(DataFormats.Bitmap) Then
 
             SetInitialCondtions()
 
