@@ -106,6 +106,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
             ' on repaint, while draw writes into image, which is what gets saved and reloaded.
             gfx.DrawLine(p, LastPtx, LastPty, e.X, e.Y)
             draw.DrawLine(p, LastPtx, LastPty, e.X, e.Y)
+            p.Dispose()
             LastPtx = e.X
             LastPty = e.Y
 
@@ -122,6 +123,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
                 ' the preview line only ever lives on gfx. The line reaches image only on MouseUp.
                 gfx.DrawImage(image, 0, 0)
                 gfx.DrawLine(p, pt, e.Location)
+                p.Dispose()
             End If
 
         ElseIf shape = "color" Then
@@ -147,6 +149,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
                 gfx.DrawImage(tempi, 0, 0)
                 tempi.Dispose()
                 g.Dispose()
+                p.Dispose()
             End If
         ElseIf shape = "close" Then
             Dim c As New SolidBrush(ColorPanelColor)
@@ -158,6 +161,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
             draw.FillEllipse(whiteBrush, New Rectangle(e.X - 1, e.Y - 1, 8, 8))
 
         End If
+        squareBrush.Dispose()
         Application.DoEvents()
         GC.Collect()
 
@@ -200,7 +204,10 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
             ' Restores the screen from image to wipe the selection outline before copying. Pixels
             ' are read from image, not the screen, so the outline is never copied.
             gfx.DrawImage(image, 0, 0)
-            Dim r As Rectangle = MakeRectangles(LastPtx, e.X, LastPty, e.Y)
+            ' Only the part of the rectangle on the page is copied, and a click without a drag copies
+            ' nothing.
+            Dim r As Rectangle = Rectangle.Intersect(MakeRectangles(LastPtx, e.X, LastPty, e.Y), New Rectangle(Point.Empty, image.Size))
+            If r.Width = 0 Or r.Height = 0 Then drawingnow = False : Exit Sub
             Dim img As New Bitmap(r.Width, r.Height)
             For col As Integer = 0 To img.Width - 1
                 For ii As Integer = 0 To img.Height - 1
@@ -242,6 +249,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
         Dim ImageName As String
         ' Add the files to the array
         ImageArray = e.Data.GetData(DataFormats.FileDrop)
+        If ImageArray Is Nothing Then Exit Sub
         ' Only the first dropped file is used.
         ImageName = ImageArray.GetValue(0).ToString
         Try
@@ -256,7 +264,9 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
             SetInitialCondtions()
             ' The dropped image is stretched to the canvas, and preimage is drawn on top of it. BG
             ' then takes a copy of the result so erasing returns to the dropped picture.
+            Dim dropped As Bitmap = img
             img = New Bitmap(img, PictureBox1.Width, PictureBox1.Height)
+            dropped.Dispose()
             draw.DrawImage(img, 0, 0)
             draw.DrawImage(preimage, 0, 0)
             gfx = PictureBox1.CreateGraphics
@@ -538,6 +548,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
         If Not Pagenow = 1 Then
             Try
                 image.Save(Temp & Pagenow & ".jpg", ImageFormat.Jpeg)
+                BG.Save(TempBG & Pagenow & ".TxtBG", ImageFormat.Jpeg)
             Catch ex As Exception
             End Try
             Pagenow = Pagenow - 1
@@ -748,8 +759,10 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
             SetInitialCondtions()
 
             Dim newBg As New Bitmap(openfile.FileName)
+            Dim opened As Bitmap = newBg
 
             newBg = New Bitmap(newBg, PictureBox1.Width, PictureBox1.Height)
+            opened.Dispose()
             UseBG(newBg)
         End If
     End Sub
@@ -878,6 +891,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
         Dim picgraph As Graphics = Graphics.FromImage(OpenImage1)
         picgraph.DrawImage(img, 0, 0, img.Width, img.Height)
         img.Dispose()
+        picgraph.Dispose()
     End Function
     Public Sub InsertImg(ByVal img As Bitmap, ByVal e As Point)
         Try
@@ -908,10 +922,17 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
     End Sub
 
     Private Sub PictureBox29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox29.Click
-        ' Only later saves use the new folder. Pages already saved stay under the previous folder,
-        ' and no folder is created here.
-        My.Settings.templink = InputBox("Set the Temp link for exporting:", "Bralanix Blackboard temp link selection", My.Settings.templink)
+        ' Only later saves use the new folder, whose page folders are made here. Pages already
+        ' saved stay under the previous folder. Cancel, or an empty answer, keeps the folder.
+        Dim link As String = InputBox("Set the Temp link for exporting:", "Bralanix Blackboard temp link selection", My.Settings.templink)
+        If link = "" Then Exit Sub
+        My.Settings.templink = link
         Temp = Path.Combine(My.Settings.templink, "Blackboard") & Path.DirectorySeparatorChar
         TempBG = Path.Combine(My.Settings.templink, "BlackboardBG") & Path.DirectorySeparatorChar
+        Try
+            Directory.CreateDirectory(Temp)
+            Directory.CreateDirectory(TempBG)
+        Catch ex As Exception
+        End Try
     End Sub
 End Class

@@ -31,6 +31,7 @@ Public Class PicPreview
             Dim R As Bitmap = New Bitmap(TmpBmp.Width, TmpBmp.Height)
             Dim G As Graphics = Graphics.FromImage(R)
             G.DrawImage(TmpBmp, 0, 0, TmpBmp.Width, TmpBmp.Height)
+            G.Dispose()
             TmpBmp.Dispose()
             Return R
         Catch ex As Exception
@@ -127,6 +128,7 @@ Public Class PicPreview
     Private Sub rtb1_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop
         ' Only the first dropped path is used, and a path without a dot is ignored.
         Dim ar As Array = e.Data.GetData(DataFormats.FileDrop)
+        If ar Is Nothing Then Exit Sub
         Dim tx As String = ar.GetValue(0).ToString
         If tx.Contains(".") Then
             'is a file
@@ -167,8 +169,8 @@ Public Class PicPreview
         Files = tmp
         tmp = Nothing
 
-        ' If fname is not found, or an entry or fname is Nothing, the exception is swallowed and i
-        ' keeps its old value.
+        ' If fname is not found, or fname is Nothing, i stays at the first picture.
+        i = 0
         Try
             For a = 0 To Files.Length - 1
                 If Files(a).ToLower = fname.ToLower Then
@@ -254,8 +256,8 @@ Public Class PicPreview
     Dim q As Integer
     Private Sub PicPreview_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         dragging = True
-        x = Me.PointToClient(MousePosition).X
-        y = Me.PointToClient(MousePosition).Y
+        x = MousePosition.X - Me.Left
+        y = MousePosition.Y - Me.Top
 
         lastptx = e.X
         lastpty = e.Y
@@ -286,9 +288,11 @@ Public Class PicPreview
         Dim I_Width, I_Height As Integer
         I_Width = Convert.ToInt32(img.Width * ZoomValue)
         I_Height = Convert.ToInt32(img.Height * ZoomValue)
-        Standard = New Bitmap(img, I_Width, I_Height)
+        Standard = New Bitmap(I_Width, I_Height)
         objGraphics = Graphics.FromImage(Standard)
         objGraphics.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.HighQualityBicubic
+        objGraphics.DrawImage(img, 0, 0, I_Width, I_Height)
+        objGraphics.Dispose()
         Return Standard
     End Function
 
@@ -312,6 +316,7 @@ Public Class PicPreview
                     ' The strokes go to the window surface from CreateGraphics, not into
                     ' BackgroundImage, so a repaint erases them.
                     gfx.DrawLine(DrawPen, lastptx, lastpty, e.X, e.Y)
+                    DrawPen.Dispose()
 
                     ' setting up my points for the next line.
                     lastptx = e.X
@@ -344,6 +349,7 @@ Public Class PicPreview
     Private Sub Drawpanel_Click(sender As Object, e As System.EventArgs) Handles Drawpanel.Click
         If Draw Then
             Draw = False
+            gfx.Dispose()
             Drawpanel.ForeColor = Color.White
         Else
             ' gfx is created only when the pen is switched on, and drawing only happens while Draw

@@ -202,6 +202,9 @@ Public Class BoardTests
                 Click(board.PictureBox24)
                 Assert.Equal("Image copied to Clipboard", Said(Sub() Drag(board.PictureBox1, P(150, 120), P(100, 50))))
                 Assert.Equal(corner, At(board, 100, 50))
+                ' A click copies nothing; a drag past the canvas edge copies the part on the page.
+                Assert.Null(Said(Sub() Drag(board.PictureBox1, P(150, 120))))
+                Assert.Equal("Image copied to Clipboard", Said(Sub() Drag(board.PictureBox1, P(150, 120), P(-20, 50))))
             End Sub)
     End Sub
 
@@ -278,6 +281,8 @@ Public Class BoardTests
                 Dim text = Path.Combine(Folder, "notes.txt")
                 File.WriteAllText(text, "no picture")
                 Assert.Equal("Not a proper image", Said(Sub() Drop(board, text)))
+                Assert.Null(Said(Sub() Drop(board, New DataObject(DataFormats.Bitmap, Solid(40, 30, Color.Red)))))
+                Assert.Equal(Color.Blue.ToArgb(), At(board, 150, 200))
             End Sub)
     End Sub
 
@@ -298,8 +303,12 @@ Public Class BoardTests
         Run(Sub()
                 Dim board = Fresh()
                 Dim other = Path.Combine(Folder, "other")
-                Directory.CreateDirectory(Path.Combine(other, "Blackboard"))
-                Directory.CreateDirectory(Path.Combine(other, "BlackboardBG"))
+                WhileOpen(Sub() Click(board.PictureBox29),
+                          Function(box)
+                              box.CancelButton.PerformClick()
+                              Return Nothing
+                          End Function)
+                Assert.Equal(Folder, Global.teb.My.MySettings.Default.templink)
                 WhileOpen(Sub() Click(board.PictureBox29),
                           Function(box)
                               box.Controls.OfType(Of TextBox)().Single().Text = other

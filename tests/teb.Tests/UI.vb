@@ -83,7 +83,11 @@ Friend Module UI
     End Sub
 
     Sub Drop(ByVal target As Control, ByVal file As String)
-        Raise(target, "DragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {file}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+        Drop(target, New DataObject(DataFormats.FileDrop, New String() {file}))
+    End Sub
+
+    Sub Drop(ByVal target As Control, ByVal data As DataObject)
+        Raise(target, "DragDrop", New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
     End Sub
 
     Sub Key(ByVal target As Control, ByVal keyData As Keys)
@@ -181,6 +185,7 @@ Friend Module UI
     ''' Drops the second of three pictures, in a folder with a file that is no picture, on form
     ''' (their names have capitals, as paths are case-sensitive here);
     ''' three steps to the right, and three to the left, each show the three and come back.
+    ''' A drop of picture data that names no file changes nothing.
     ''' </summary>
     Sub BrowsesItsFolderWrapping(ByVal form As Form)
         Dim pictures = Path.Combine(Folder, "Pictures")
@@ -192,6 +197,7 @@ Friend Module UI
         File.WriteAllText(Path.Combine(pictures, "notes.txt"), "no picture")
         form.Show()
         Drop(form, Path.Combine(pictures, "Lime.bmp"))
+        Drop(form, New DataObject(DataFormats.Bitmap, Solid(40, 30, Color.Red)))
         Assert.Equal(colours(1), Shown(form))
         For Each direction In {Keys.Right, Keys.Left}
             Dim seen As New List(Of Integer)
