@@ -648,6 +648,7 @@ Partial Class Blackboard
         Me.Controls.Add(Me.PictureBox1)
         Me.DoubleBuffered = True
         Me.Icon = My.Resources.Resources.te7
+        Me.KeyPreview = True
         Me.MinimumSize = New System.Drawing.Size(982, 480)
         Me.Name = "Blackboard"
         Me.Text = "Blackboard"

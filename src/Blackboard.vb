@@ -222,8 +222,8 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
     End Sub
 
     Private Sub Blackboard_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown, TrackBar1.KeyDown
-        ' Every key is marked handled, and this also handles TrackBar1, so the arrow keys change
-        ' pages instead of moving the slider.
+        ' Every key is marked handled, and KeyPreview brings TrackBar1's keys here first, so the
+        ' arrow keys change pages instead of moving the slider.
         e.Handled = True
         e.SuppressKeyPress = True
 

@@ -155,6 +155,10 @@ Public Class BoardTests
                 Key(board, Keys.Left)
                 Assert.Equal("1/2", board.Label4.Text)
                 Assert.True(board.image.GetPixel(150, 100).R > 200)
+                ' Right on the width slider turns the page and leaves the width.
+                Press(board.TrackBar1, Keys.Right)
+                Assert.Equal("2/2", board.Label4.Text)
+                Assert.Equal("3", board.Label1.Text)
             End Sub)
     End Sub
 

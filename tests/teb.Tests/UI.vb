@@ -95,6 +95,14 @@ Friend Module UI
     End Sub
 
     ''' <summary>
+    ''' A key pressed on target as the system hands it in: as a message to its window.
+    ''' </summary>
+    Sub Press(ByVal target As Control, ByVal keyData As Keys)
+        Dim keyDown As Message = Message.Create(target.Handle, &H100, New IntPtr(keyData), IntPtr.Zero)
+        target.GetType().GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {keyDown})
+    End Sub
+
+    ''' <summary>
     ''' Runs steps that open modal windows, hands each window once to answer, and returns what
     ''' answer gave back last.
     ''' </summary>
