@@ -106,7 +106,6 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
             ' on repaint, while draw writes into image, which is what gets saved and reloaded.
             gfx.DrawLine(p, LastPtx, LastPty, e.X, e.Y)
             draw.DrawLine(p, LastPtx, LastPty, e.X, e.Y)
-            p.Dispose()
             LastPtx = e.X
             LastPty = e.Y
 
@@ -123,7 +122,6 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
                 ' the preview line only ever lives on gfx. The line reaches image only on MouseUp.
                 gfx.DrawImage(image, 0, 0)
                 gfx.DrawLine(p, pt, e.Location)
-                p.Dispose()
             End If
 
         ElseIf shape = "color" Then
@@ -149,7 +147,6 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
                 gfx.DrawImage(tempi, 0, 0)
                 tempi.Dispose()
                 g.Dispose()
-                p.Dispose()
             End If
         ElseIf shape = "close" Then
             Dim c As New SolidBrush(ColorPanelColor)
@@ -161,7 +158,6 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
             draw.FillEllipse(whiteBrush, New Rectangle(e.X - 1, e.Y - 1, 8, 8))
 
         End If
-        squareBrush.Dispose()
         Application.DoEvents()
         GC.Collect()
 
