@@ -19,7 +19,7 @@ Public Class Blackboard
     Public drawingnow As Boolean
     Private save As String
     Public Pagenow As Integer = 1
-    Public I As Integer = 1
+    Public Pages As Integer = 1
     Private penWidth As Integer = 3
 
     Public Temp As String
@@ -27,7 +27,7 @@ Public Class Blackboard
     Private ColorPanelColor As Color
     Private LastPtx As Integer
     Private LastPty As Integer
-    Private texture As Boolean = False
+    Private pickColor As Boolean = False
     Private startH As Integer
     Private startW As Integer
     Private TB As TextureBrush
@@ -36,7 +36,7 @@ Public Class Blackboard
     Private ZFh As Double
     Friend LoadedRTB As Boolean = False
     Private BG As Image
-    Private IntCache As Integer = 3
+    Private KeptWidth As Integer = 3
 
     <DllImport("dwmapi.dll")> _
 Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef pMarinset As MARGINS) As Integer
@@ -51,7 +51,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
         <System.Runtime.InteropServices.FieldOffset(0)> _
         Dim a4 As Integer
     End Structure
-    Private Sub P1_Mousedown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseDown
+    Private Sub PictureBox1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseDown
         ' A right click toggles eraser mode, and the method then exits because only the left
         ' button draws.
         If e.Button = Windows.Forms.MouseButtons.Right Then ChangeColorCircle()
@@ -60,12 +60,10 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
         pt = e.Location
 
         Try
-            If texture Then
-                ' Texture mode samples the canvas colour under the click. A read outside the
+            If pickColor Then
+                ' Picking mode samples the canvas colour under the click. A read outside the
                 ' bitmap is swallowed and the pen keeps its colour.
-                Dim Color2 As Color = image.GetPixel(e.X, e.Y)
-
-                ColorPanelColor = Color2
+                ColorPanelColor = image.GetPixel(e.X, e.Y)
                 penColor = ColorPanelColor
             End If
 
@@ -80,7 +78,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
         drawingnow = True
     End Sub
 
-    Private Sub Form1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove
+    Private Sub PictureBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove
 
         If Not e.Button = Windows.Forms.MouseButtons.Left Then Exit Sub
 
@@ -140,10 +138,10 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
                 tempi = New Bitmap(image)
                 Dim g As Graphics = Graphics.FromImage(tempi)
                 g.SmoothingMode = SmoothingMode.AntiAlias
-                ' MakeRectangles orders the corners. From (50,80) to (20,30) gives X=20, Y=30,
+                ' MakeRectangle orders the corners. From (50,80) to (20,30) gives X=20, Y=30,
                 ' W=30, H=50.
-                Dim ZXZY As Rectangle = MakeRectangles(LastPtx, e.X, LastPty, e.Y)
-                g.DrawRectangle(p, ZXZY)
+                Dim selection As Rectangle = MakeRectangle(LastPtx, e.X, LastPty, e.Y)
+                g.DrawRectangle(p, selection)
                 gfx.DrawImage(tempi, 0, 0)
                 tempi.Dispose()
                 g.Dispose()
@@ -170,7 +168,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
         Return 0 - INT
     End Function
 
-    Public Function MakeRectangles(ByVal FromX As Integer, ByVal ToX As Integer, ByVal FromY As Integer, ByVal ToY As Integer)
+    Public Function MakeRectangle(ByVal FromX As Integer, ByVal ToX As Integer, ByVal FromY As Integer, ByVal ToY As Integer)
         Dim X As Integer
         Dim Y As Integer
         Dim W As Integer
@@ -202,7 +200,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
             gfx.DrawImage(image, 0, 0)
             ' Only the part of the rectangle on the page is copied, and a click without a drag copies
             ' nothing.
-            Dim r As Rectangle = Rectangle.Intersect(MakeRectangles(LastPtx, e.X, LastPty, e.Y), New Rectangle(Point.Empty, image.Size))
+            Dim r As Rectangle = Rectangle.Intersect(MakeRectangle(LastPtx, e.X, LastPty, e.Y), New Rectangle(Point.Empty, image.Size))
             If r.Width = 0 Or r.Height = 0 Then drawingnow = False : Exit Sub
             Dim img As New Bitmap(r.Width, r.Height)
             For col As Integer = 0 To img.Width - 1
@@ -257,7 +255,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
             If Moved Then
                 Nextp()
             End If
-            SetInitialCondtions()
+            SetInitialConditions()
             ' The dropped image is stretched to the canvas, and preimage is drawn on top of it. BG
             ' then takes a copy of the result so erasing returns to the dropped picture.
             Dim dropped As Bitmap = img
@@ -277,7 +275,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
             box("Not a proper image")
         End Try
     End Sub
-    Private Sub Form1_DragEnter(ByVal sender As Object, _
+    Private Sub form_DragEnter(ByVal sender As Object, _
                 ByVal e As System.Windows.Forms.DragEventArgs) _
                 Handles Me.DragEnter, PictureBox1.DragEnter
         ' Check if files are present or not
@@ -289,7 +287,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
         End If
     End Sub
 
-    Private Sub BackBoard_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Blackboard_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             Dim formlst As FormCollection = Application.OpenForms
             ' Saves the page being shown before the bitmaps and graphics are disposed. Any failure
@@ -326,7 +324,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
         ' Maximises before the bitmaps are sized, so image and the screen surface are created at
         ' the maximised canvas size. The size is also recorded as the baseline in startW and
         ' startH.
-        SetInitialCondtions()
+        SetInitialConditions()
         Me.BackgroundImage = themechosen
         If Not IsNothing(Me.BackgroundImage) Then
             Try
@@ -360,9 +358,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
             Dim margins As MARGINS = New MARGINS
             ' 114 equals the height of Panel1, the toolbar strip. Any DWM failure is ignored.
             margins.a4 = 114
-            Dim hwnd As IntPtr = Me.Handle
-
-            Dim DwmSucessful As Integer = DwmExtendFrameIntoClientArea(hwnd, margins)
+            DwmExtendFrameIntoClientArea(Me.Handle, margins)
         Catch ex As Exception
 
         End Try
@@ -370,7 +366,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
     End Sub
 
     Private Sub NewFile(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
-        SetInitialCondtions()
+        SetInitialConditions()
 
         image = Nothing
         image = New Bitmap(BG, PictureBox1.Size.Width, PictureBox1.Size.Height)
@@ -392,7 +388,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
         PictureBox4.BackColor = Color.Transparent
         PictureBox28.BackColor = Color.Transparent
 
-        ChangeTo(IntCache)
+        ChangeTo(KeptWidth)
 
         PictureBox15.BackColor = Color.Transparent
 
@@ -403,7 +399,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
     Private Sub PictureBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
         ' The width is set first, as its Scroll handler would switch a width of 10 or less back to
         ' freehand.
-        ChangeTo(IntCache)
+        ChangeTo(KeptWidth)
         shape = "rect"
         PictureBox3.BackColor = Color.Transparent
         PictureBox2.BackColor = Color.Transparent
@@ -442,8 +438,8 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
         End Try
         Pagenow = Pagenow + 1
         Moved = False
-        If Pagenow > I Then
-            SetInitialCondtions()
+        If Pagenow > Pages Then
+            SetInitialConditions()
 
             image = Nothing
             image = New Bitmap(My.Resources.bg11, PictureBox1.Size.Width, PictureBox1.Size.Height)
@@ -453,7 +449,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
             draw = Graphics.FromImage(image)
             gfx = PictureBox1.CreateGraphics
             preimage = New Bitmap(PictureBox1.Width, PictureBox1.Height)
-            I = I + 1
+            Pages = Pages + 1
         Else
             Try
                 ' Reopening a page reloads both its drawing and its background. Each is copied
@@ -486,7 +482,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
         If Clipboard.GetDataObject Is Nothing Then Exit Sub
         If Clipboard.GetDataObject.GetDataPresent(DataFormats.Bitmap) Then
 
-            SetInitialCondtions()
+            SetInitialConditions()
 
             Dim bm As Bitmap = Clipboard.GetDataObject.GetData(DataFormats.Bitmap)
 
@@ -553,7 +549,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
 
             Try
 
-                SetInitialCondtions()
+                SetInitialConditions()
 
 
                 Call OpenImage(Temp & Pagenow & ".jpg")
@@ -580,7 +576,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
         draw = Graphics.FromImage(image)
         gfx = PictureBox1.CreateGraphics
         PictureBox1.Image = image
-        Label4.Text = Pagenow & "/" & I
+        Label4.Text = Pagenow & "/" & Pages
 
         GC.Collect()
     End Sub
@@ -629,12 +625,12 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
         End Try
     End Sub
 
-    Private Sub PictureBox14_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox7.MouseDown, PictureBox12.MouseDown, PictureBox13.MouseDown, PictureBox18.MouseDown, PictureBox19.MouseDown, PictureBox22.MouseDown, PictureBox21.MouseDown, PictureBox20.MouseDown, PictureBox28.MouseDown, PictureBox11.MouseDown
+    Private Sub Swatch_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox7.MouseDown, PictureBox12.MouseDown, PictureBox13.MouseDown, PictureBox18.MouseDown, PictureBox19.MouseDown, PictureBox22.MouseDown, PictureBox21.MouseDown, PictureBox20.MouseDown, PictureBox28.MouseDown, PictureBox11.MouseDown
 
-        texture = False
+        pickColor = False
         If e.Button = Windows.Forms.MouseButtons.Left Then
             ' PictureBox28 is also wired here. Its Click runs after this MouseDown and sets
-            ' texture back to True, so that swatch picks colours from the canvas instead.
+            ' pickColor back to True, so that swatch picks colours from the canvas instead.
             penColor = sender.backcolor
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
 
@@ -649,7 +645,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
 
         PictureBox15.BackColor = Color.Transparent
 
-        ' Leaving eraser mode always resets the width to 3, not to IntCache.
+        ' Leaving eraser mode always resets the width to 3, not to KeptWidth.
         If shape = "color" Then shape = "circle" : penWidth = 3 : TrackBar1.Value = 3 : PictureBox3.BackColor = Color.Yellow : PictureBox2.BackColor = Color.Transparent : PictureBox4.BackColor = Color.Transparent
 
 
@@ -673,10 +669,10 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
             PictureBox4.BackColor = Color.Transparent
             PictureBox28.BackColor = Color.Transparent
 
-            ChangeTo(IntCache)
+            ChangeTo(KeptWidth)
         Else
             ' Keeps the width in use before erasing so leaving eraser mode restores it.
-            IntCache = penWidth
+            KeptWidth = penWidth
             ' Width 20 is above 10, so the Scroll handler switches to "rect" first. shape must be
             ' set to "color" after this call or that switch would win.
             ChangeTo(20)
@@ -697,7 +693,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
     ''' <summary>
     ''' Maximises and records the window size that later zoom ratios are measured against.
     ''' </summary>
-    Public Sub SetInitialCondtions()
+    Public Sub SetInitialConditions()
         WindowState = FormWindowState.Maximized
         startH = Me.Height
         startW = Me.Width
@@ -752,7 +748,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
         Dim openfile As New OpenFileDialog
         openfile.Filter = "Images|*.bmp;*.jpg;*.jpg;*.gif"
         If Not openfile.ShowDialog = Windows.Forms.DialogResult.Cancel Then
-            SetInitialCondtions()
+            SetInitialConditions()
 
             Dim newBg As New Bitmap(openfile.FileName)
             Dim opened As Bitmap = newBg
@@ -798,11 +794,11 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
 
         ' Shows the previous page's saved drawing in a preview. If that file cannot be read,
         ' nothing is shown.
-        Dim PathToBG As String = Temp & OldPageNow & ".jpg"
+        Dim PathToPage As String = Temp & OldPageNow & ".jpg"
         Try
 
 
-            Dim ImageTB As New Bitmap(PathToBG)
+            Dim ImageTB As New Bitmap(PathToPage)
             Dim imgg As New Bitmap(ImageTB.Width, ImageTB.Height)
             Dim g As Graphics = Graphics.FromImage(imgg)
             g.DrawImage(ImageTB, 0, 0, ImageTB.Width, ImageTB.Height)
@@ -849,7 +845,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
     End Sub
 
     Private Sub PictureBox28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox28.Click
-        texture = True
+        pickColor = True
         PictureBox15.BackColor = Color.Transparent
         If shape = "color" Then shape = "circle" : penWidth = 3 : TrackBar1.Value = 3 : PictureBox3.BackColor = Color.Yellow : PictureBox2.BackColor = Color.Transparent : PictureBox4.BackColor = Color.Transparent
 

@@ -167,7 +167,7 @@ Public Class BoardTests
         Run(Sub()
                 Dim board = Fresh()
                 board.Pagenow = 40
-                board.I = 40
+                board.Pages = 40
                 Assert.Equal("You have reached the maximum number of pages. Restart to try again.", Said(Sub() Click(board.nextpage)))
                 Assert.Equal(40, board.Pagenow)
             End Sub)
@@ -201,7 +201,7 @@ Public Class BoardTests
     Sub CopyOfARegionDraggedUpAndLeftIsSaidAndLeavesNoOutline()
         Run(Sub()
                 Dim board = Fresh()
-                Assert.Equal(New Rectangle(20, 30, 30, 50), board.MakeRectangles(50, 20, 80, 30))
+                Assert.Equal(New Rectangle(20, 30, 30, 50), board.MakeRectangle(50, 20, 80, 30))
                 Dim corner = At(board, 100, 50)
                 Click(board.PictureBox24)
                 Assert.Equal("Image copied to Clipboard", Said(Sub() Drag(board.PictureBox1, P(150, 120), P(100, 50))))
