@@ -12,7 +12,6 @@ Public Class PicPreview
     <DllImportAttribute("dwmapi.dll")> _
     Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef pMarinset As MARGINS) As Integer
     End Function
-    Private Image As Image
 
 
     Friend Link As String
@@ -48,13 +47,7 @@ Public Class PicPreview
             End If
             i -= 1
             Try
-                Image = OpenImage(Files(i))
-
-                Me.BackgroundImage = Image
-
-                ' The form's BackgroundImage keeps the bitmap; only this field's reference is
-                ' dropped.
-                Image = Nothing
+                Me.BackgroundImage = OpenImage(Files(i))
 
             Catch ex As Exception
 
@@ -77,11 +70,7 @@ Public Class PicPreview
 
             Try
 
-                Image = OpenImage(Files(i))
-
-                Me.BackgroundImage = Image
-
-                Image = Nothing
+                Me.BackgroundImage = OpenImage(Files(i))
             Catch ex As Exception
 
             End Try
@@ -90,15 +79,15 @@ Public Class PicPreview
 
         End Try
     End Sub
-    ' Drawpanel holds the focus, so Left and Right are marked as input keys to reach mbox_KeyDown
-    ' instead of moving the focus.
+    ' Drawpanel holds the focus, so Left and Right are marked as input keys to reach
+    ' PicPreview_KeyDown instead of moving the focus.
     Private Sub Drawpanel_PreviewKeyDown(sender As Object, e As PreviewKeyDownEventArgs) Handles Drawpanel.PreviewKeyDown
         If e.KeyCode = Keys.Left Or e.KeyCode = Keys.Right Then e.IsInputKey = True
     End Sub
     Private Sub PicPreview_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         GC.Collect()
     End Sub
-    Private Sub Form_close(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub PicPreview_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
 
     End Sub
@@ -107,7 +96,7 @@ Public Class PicPreview
     ''' KeyPreview is on, so these keys arrive here even when a child control has focus. Suppressing
     ''' them stops Space or Enter from also clicking the focused button.
     ''' </summary>
-    Private Sub mbox_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub PicPreview_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.DialogResult = System.Windows.Forms.DialogResult.No
             Me.Close()
@@ -125,7 +114,7 @@ Public Class PicPreview
             SwitchView()
         End If
     End Sub
-    Private Sub rtb1_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop
+    Private Sub PicPreview_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop
         ' Only the first dropped path is used, and a path without a dot is ignored.
         Dim ar As Array = e.Data.GetData(DataFormats.FileDrop)
         If ar Is Nothing Then Exit Sub
@@ -182,7 +171,7 @@ Public Class PicPreview
 
         End Try
     End Sub
-    Private Sub Form1_DragEnter(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Me.DragEnter
+    Private Sub PicPreview_DragEnter(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Me.DragEnter
         If e.Data.GetDataPresent(DataFormats.Bitmap) Or e.Data.GetDataPresent(DataFormats.FileDrop) Then
             e.Effect = DragDropEffects.Copy
         Else
@@ -322,9 +311,6 @@ Public Class PicPreview
                     lastptx = e.X
                     lastpty = e.Y
                 Else
-                    Dim ptx, pty As Integer
-                    ptx = MousePosition.X
-                    pty = MousePosition.Y
                     ' x and y are the grab offset taken at MouseDown, so the window follows the
                     ' cursor from the same point.
                     Me.Location = New Point(MousePosition.X - x, MousePosition.Y - y)
@@ -415,14 +401,10 @@ Public Class PicPreview
     Sub Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Try
             Label1.Visible = False
-            Dim x As New Random
+            Dim ra As New Random
             ' The upper bound of Random.Next is exclusive, so indexes run from 0 to Length-1.
-            Dim a = x.Next(0, Me.Files.Length)
-            Image = OpenImage(Files(a))
-
-            Me.BackgroundImage = Image
-
-            Image = Nothing
+            Dim a = ra.Next(0, Me.Files.Length)
+            Me.BackgroundImage = OpenImage(Files(a))
         Catch ex As Exception
             ' Any failure, such as Files never being loaded, stops the slideshow.
             Timer1.Enabled = False
