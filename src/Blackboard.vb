@@ -868,7 +868,7 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
             openfile.Filter = "Images|*.bmp;*.jpg;*.jpg;*.gif"
             If Not openfile.ShowDialog = Windows.Forms.DialogResult.OK Then Exit Sub
 
-            Dim ii As Bitmap = OpenImage1(openfile.FileName)
+            Dim ii As Bitmap = OpenImageCopy(openfile.FileName)
             Dim pic As New Pic2
             pic.BackgroundImage = ii
             pic.Show()
@@ -876,11 +876,11 @@ Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef 
         End Try
     End Sub
 
-    Public Function OpenImage1(ByVal link As String) As Bitmap
+    Public Function OpenImageCopy(ByVal link As String) As Bitmap
         Dim img As New Bitmap(link)
         ' Copies the file into a new bitmap so the source file is not kept open.
-        OpenImage1 = New Bitmap(img.Width, img.Height)
-        Dim picgraph As Graphics = Graphics.FromImage(OpenImage1)
+        OpenImageCopy = New Bitmap(img.Width, img.Height)
+        Dim picgraph As Graphics = Graphics.FromImage(OpenImageCopy)
         picgraph.DrawImage(img, 0, 0, img.Width, img.Height)
         img.Dispose()
         picgraph.Dispose()
