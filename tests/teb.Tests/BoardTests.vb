@@ -1,5 +1,5 @@
 ''' <summary>
-''' The jobs of the Blackboard window, on the board that the program's start makes.
+''' What the Blackboard window does, on the board that the program's start makes.
 ''' </summary>
 Public Class BoardTests
     Private Shared ReadOnly White As Integer = Color.White.ToArgb()

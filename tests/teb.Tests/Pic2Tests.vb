@@ -1,5 +1,5 @@
 ''' <summary>
-''' The jobs of Pic2, the floating picture over the board.
+''' What Pic2, the floating picture over the board, does.
 ''' </summary>
 Public Class Pic2Tests
     Private Shared Function Floating(ByVal picture As Bitmap) As Pic2

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The jobs of PicPreview, the preview of the previous page.
+''' What PicPreview, the preview of the previous page, does.
 ''' </summary>
 Public Class PicPreviewTests
     <Fact>
